@@ -45,7 +45,6 @@ Public Class AcadDocument
     Friend Sub New(fileName As String)
         FullName = IO.Path.GetFullPath(fileName)
         SelectionSets = New AcadSelectionSets(Me)
-        ActiveSelectionSet = New AcadSelectionSet(Me, "")
         Dim lines As String() = File.ReadAllLines(FullName)
         Dim section As String = "", kind As String = ""
         Dim record As AcadObject = Nothing
