@@ -482,7 +482,7 @@ Public Class Form1
             Dim iTxtIntCount As Integer = 0
             If SSS.Count > 0 Then
                 Dim Entity As Object
-                For Each Entity In ThisDrawing.ActiveSelectionSet
+                For Each Entity In SSS
                     ProgressBar1.Value += 1
                     iTxtCount += 1
                     ' Texts on locked layers are counted but left unchanged; the summary lists

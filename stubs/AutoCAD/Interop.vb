@@ -40,11 +40,13 @@ Public Class AcadDocument
 
     Public ReadOnly Property Layers As New AcadLayers
     Public ReadOnly Property SelectionSets As AcadSelectionSets
-    Public Property ActiveSelectionSet As AcadSelectionSet
+    ''' <summary>The pickfirst set: what was gripped before a command, nothing in a drawing just opened.</summary>
+    Public ReadOnly Property ActiveSelectionSet As AcadSelectionSet
 
     Friend Sub New(fileName As String)
         FullName = IO.Path.GetFullPath(fileName)
         SelectionSets = New AcadSelectionSets(Me)
+        ActiveSelectionSet = New AcadSelectionSet(Me, "PICKFIRST")
         Dim lines As String() = File.ReadAllLines(FullName)
         Dim section As String = "", kind As String = ""
         Dim record As AcadObject = Nothing
@@ -132,7 +134,6 @@ Public Class AcadSelectionSet
         For Each entity As AcadEntity In Document.Entities
             If FilterType Is Nothing OrElse Passes(entity, FilterType, FilterData, 0, False) Then Entities.Add(entity)
         Next
-        Document.ActiveSelectionSet = Me
     End Sub
 
     Private Shared Function Passes(entity As AcadEntity, types As Short(), data As Object(), ByRef i As Integer, anyOf As Boolean) As Boolean
