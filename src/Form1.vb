@@ -413,8 +413,9 @@ Public Class Form1
             ' invariant culture, so '.' is the decimal separator.
             txtSize = (Double.Parse(ComboBox1.Text, Globalization.CultureInfo.InvariantCulture) * Double.Parse(ComboBox2.Text, Globalization.CultureInfo.InvariantCulture)) / einheit
         Catch
-            ' Retry with a leading "0" so an empty box reads as 0, which both buttons then reject.
-            txtSize = (Double.Parse("0" & ComboBox1.Text, Globalization.CultureInfo.InvariantCulture) * Double.Parse("0" & ComboBox2.Text, Globalization.CultureInfo.InvariantCulture)) / einheit
+            ' Retry with Val, which reads only a leading number, so an empty box or pasted text
+            ' without a number reads as 0, which both buttons then reject.
+            txtSize = (Val("0" & ComboBox1.Text) * Val("0" & ComboBox2.Text)) / einheit
         End Try
 
     End Function
