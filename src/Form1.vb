@@ -123,16 +123,16 @@ Public Class Form1
 
     Private Sub MenuItems_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem_1_Fenster.Click, ToolStripMenuItem_1_Ende.Click, ToolStripMenuItem_2_Hilfe.Click, ToolStripMenuItem_2_Homepage.Click, ToolStripMenuItem_2_Support.Click, ToolStripMenuItem_2_Update.Click, ToolStripMenuItem_2_Info.Click
 
-        Dim sender_therefore As ToolStripMenuItem = CType(sender, ToolStripMenuItem)
+        Dim item As ToolStripMenuItem = CType(sender, ToolStripMenuItem)
 
-        If sender_therefore Is ToolStripMenuItem_1_Fenster Then
+        If item Is ToolStripMenuItem_1_Fenster Then
             Me.WindowState = FormWindowState.Minimized
         End If
-        If sender_therefore Is ToolStripMenuItem_1_Ende Then Application.Exit()
+        If item Is ToolStripMenuItem_1_Ende Then Application.Exit()
 
 #Region "Hilfe-Menü"
 
-        If sender_therefore Is ToolStripMenuItem_2_Hilfe Then
+        If item Is ToolStripMenuItem_2_Hilfe Then
             Dim pathhelp As String
             ' Only UI cultures named "de-..." get German help; a neutral "de" falls back to
             ' English.
@@ -153,7 +153,7 @@ Public Class Form1
             End Try
         End If
 
-        If sender_therefore Is ToolStripMenuItem_2_Homepage Then
+        If item Is ToolStripMenuItem_2_Homepage Then
             If Globalization.CultureInfo.CurrentUICulture.Name.StartsWith("de-") = True Then
                 Process.Start("http://www." & LCase(ProgName) & ".softhouse.example")
             Else
@@ -161,12 +161,12 @@ Public Class Form1
             End If
         End If
 
-        If sender_therefore Is ToolStripMenuItem_2_Support Then
+        If item Is ToolStripMenuItem_2_Support Then
             'Ausgabe in Standardbrowser mit Mail-Funktion
             Process.Start("mailto:info@softhouse.example?subject=" & My.Resources.strSUPPORTREQUEST & " iXText " & Version & "&body=" & Environment.OSVersion.ToString & ", AutoCAD R18")
         End If
 
-        If sender_therefore Is ToolStripMenuItem_2_Update Then
+        If item Is ToolStripMenuItem_2_Update Then
             Dim retVal As Integer
             retVal = isCurrentVersion()
             If retVal = 1 Then
@@ -190,7 +190,7 @@ Public Class Form1
             End If
         End If
 
-        If sender_therefore Is ToolStripMenuItem_2_Info Then
+        If item Is ToolStripMenuItem_2_Info Then
             MsgBox(ProgName & " " & Version & vbCrLf & My.Resources.strFOR & " AutoCAD R18 (Version 2010, 2011, 2012)" & vbCrLf & vbCrLf & System.Diagnostics.FileVersionInfo.GetVersionInfo(System.Reflection.Assembly.GetExecutingAssembly.Location).LegalCopyright & " sw-mm" & vbCrLf & "Softwareentwicklung Max Mustermann" & vbCrLf & vbCrLf & ProgName & " " & My.Resources.strFREEWARE, MsgBoxStyle.Information, Me.Text)
         End If
 
@@ -360,10 +360,10 @@ Public Class Form1
 
     Private Sub ComboBox_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles ComboBox1.KeyPress, ComboBox2.KeyPress
 
-        Dim sender_therefore As ComboBox = CType(sender, ComboBox)
+        Dim box As ComboBox = CType(sender, ComboBox)
 
         'Falls schon '.' eingeben ist, kann kein weiteres '.' mehr eingegeben werden
-        If InStr(sender_therefore.Text, ".") > 0 Then
+        If InStr(box.Text, ".") > 0 Then
             ' Once a '.' is present, only digits and backspace pass. Any other key is swallowed by
             ' replacing it with ChrW(0).
             If e.KeyChar <> "0" And e.KeyChar <> "1" And e.KeyChar <> "2" And e.KeyChar <> "3" And e.KeyChar <> "4" And e.KeyChar <> "5" And e.KeyChar <> "6" And e.KeyChar <> "7" And e.KeyChar <> "8" And e.KeyChar <> "9" And e.KeyChar <> Convert.ToChar(Keys.Back) Then e.KeyChar = ChrW(0)
