@@ -28,7 +28,7 @@ Public Class Form1
     Private Sub GeneralErrorHandler(ByVal sender As Object, ByVal e As System.Threading.ThreadExceptionEventArgs)
 
         Dim sMsg As String
-        sMsg = My.Resources.strUNEXPECTEDERROR & ": " & vbCrLf & e.Exception.Message.ToString
+        sMsg = My.Resources.strUNEXPECTEDERROR & ": " & vbCrLf & e.Exception.Message
         MsgBox(sMsg & vbCrLf & vbCrLf & _
                My.Resources.strCONTACTSUPPORT & "!", MsgBoxStyle.Critical, Me.Text)
         'Ausgabe in Standardbrowser mit Mail-Funktion
@@ -285,7 +285,7 @@ Public Class Form1
             Next
             currentVersion = CInt(arrCurrentVersion(0) & arrCurrentVersion(1) & arrCurrentVersion(2))
 
-            If CInt(onlineVersion) <= CInt(currentVersion) Then
+            If onlineVersion <= currentVersion Then
                 isCurrentVersion = 1
             Else
                 isCurrentVersion = 0
